@@ -435,7 +435,7 @@ Partial Public Class UC_SearchStudent
             Cmb_Curso.Items.Clear()
             Cmb_Curso.Text = ""
             For Fil = 0 To DS_DetalleCurso.Tables("Tabla").Rows.Count - 1
-                Cmb_Curso.Items.Add(DS_DetalleCurso.Tables("Tabla")(Fil)("Curso"))
+                Cmb_Curso.Items.Add(DS_DetalleCurso.Tables("Tabla").Rows(Fil)("Curso"))
             Next
             ' Setting SelectedIndex fires Cmb_Curso_SelectedIndexChanged, so filling the list
             ' immediately runs a search on the first course.
@@ -467,7 +467,7 @@ Partial Public Class UC_SearchStudent
             Cmb_Curso.Text = ""
             If DS_DetalleCurso.Tables("Tabla").Rows.Count > 0 Then
                 For Fil = 0 To DS_DetalleCurso.Tables("Tabla").Rows.Count - 1
-                    Cmb_Curso.Items.Add(DS_DetalleCurso.Tables("Tabla")(Fil)("Curso"))
+                    Cmb_Curso.Items.Add(DS_DetalleCurso.Tables("Tabla").Rows(Fil)("Curso"))
                 Next
                 ' As in LlenarCursosTurno, selecting index 0 here also triggers Buscar_Curso for
                 ' the first course.
