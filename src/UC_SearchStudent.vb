@@ -160,7 +160,7 @@ Partial Public Class UC_SearchStudent
         query.Append(",DatosAlumno.Contador AS 'N'")
         query.Append(",DatosAlumno.NombreCompleto AS 'NOMBRE COMPLETO'")
         query.Append(",DatosAlumno.CURSO")
-        query.Append(",DatosAlumno.CodUEELPZ AS 'CODDB'")
+        query.Append(",DatosAlumno.CodBELVENOR AS 'CODDB'")
         query.Append(",DatosAlumno.CodBANCO")
         query.Append(",DatosAlumno.IDFuerza AS 'IDPago'")
         query.Append(",IDFuerza.Fuerza AS 'TipoPago'")
