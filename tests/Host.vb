@@ -35,7 +35,7 @@ Friend Class Host
     End Sub
 
     ''' <summary>Types the text into a box and presses Enter.</summary>
-    Friend Sub Enter(ByVal box As String, ByVal text As String)
+    Friend Sub EnterText(ByVal box As String, ByVal text As String)
         Find(Of TextBox)(box).Text = text
         Raise(Find(Of TextBox)(box), "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
@@ -57,13 +57,13 @@ Friend Class Host
     End Sub
 
     ''' <summary>A column of the grid as shown, row by row.</summary>
-    Friend Function Shown(Optional ByVal column As String = "NOMBRE COMPLETO") As String()
+    Friend Function Cells(Optional ByVal column As String = "NOMBRE COMPLETO") As String()
         Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
     End Function
 
     ''' <summary>The first letters of the names shown; each student's surname begins with its own letter.</summary>
     Friend Function Initials() As String
-        Return String.Concat(Shown().Select(Function(name) name(0)))
+        Return String.Concat(Cells().Select(Function(name) name(0)))
     End Function
 
     Friend Function Items(ByVal combo As String) As String()

@@ -44,13 +44,13 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SearchByNameFindsTheWordsInOrder()
         Using host As New Host
-            host.Enter("Txt_Nombres", "cruz alvarez")
-            Assert.Equal({"CRUZ ALVAREZ PEDRO"}, host.Shown())
+            host.EnterText("Txt_Nombres", "cruz alvarez")
+            Assert.Equal({"CRUZ ALVAREZ PEDRO"}, host.Cells())
             host.Find(Of TextBox)("Txt_Nombres").Text = " alvarez cruz "
             host.Press("Btn_Nombres")
-            Assert.Equal({"ALVAREZ CRUZ ANA MARIA"}, host.Shown())
+            Assert.Equal({"ALVAREZ CRUZ ANA MARIA"}, host.Cells())
             host.Panel.Buscar_Nombres("an ros")
-            Assert.Equal({"HUANCA QUISPE ROSA"}, host.Shown())
+            Assert.Equal({"HUANCA QUISPE ROSA"}, host.Cells())
         End Using
     End Sub
 
@@ -62,7 +62,7 @@ Public Class DatabaseTests
     Public Sub EachNameTypeSearchesItsOwnColumns(ByVal type As String, ByVal text As String, ByVal found As String)
         Using host As New Host
             host.Pick("Cmb_TipoNombre", type)
-            host.Enter("Txt_Nombres", text)
+            host.EnterText("Txt_Nombres", text)
             Assert.Equal(found, host.Initials())
         End Using
     End Sub
@@ -78,7 +78,7 @@ Public Class DatabaseTests
             Assert.Equal("D", host.Initials())
             host.Pick("Cmb_Turno", "Noche")
             Assert.Equal("E", host.Initials())
-            host.Enter("Txt_Nombres", "luis")
+            host.EnterText("Txt_Nombres", "luis")
             host.Press("Btn_Turno")
             Assert.Equal({"1SN"}, host.Items("Cmb_Curso"))
             Assert.Equal("E", host.Initials())
@@ -102,9 +102,9 @@ Public Class DatabaseTests
         Using host As New Host
             host.Pick("Cmb_Turno", "Tarde")
             host.Pick("Cmb_Curso", "2SA")
-            Assert.Equal({"FLORES MENDEZ ANA", "HUANCA QUISPE ROSA"}, host.Shown())
-            Assert.Equal({"2SA", "2SA"}, host.Shown("CURSO"))
-            host.Enter("Txt_Nombres", "luis")
+            Assert.Equal({"FLORES MENDEZ ANA", "HUANCA QUISPE ROSA"}, host.Cells())
+            Assert.Equal({"2SA", "2SA"}, host.Cells("CURSO"))
+            host.EnterText("Txt_Nombres", "luis")
             host.Press("Btn_Curso")
             Assert.Equal("FH", host.Initials())
         End Using
@@ -125,8 +125,8 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SearchByDbCodeFindsTheCodesThatContainTheText()
         Using host As New Host
-            host.Enter("Txt_SearchCodDB", "BV-10")
-            Assert.Equal({"BV-1001", "BV-1002", "BV-1013"}, host.Shown("CODDB"))
+            host.EnterText("Txt_SearchCodDB", "BV-10")
+            Assert.Equal({"BV-1001", "BV-1002", "BV-1013"}, host.Cells("CODDB"))
             host.Find(Of TextBox)("Txt_SearchCodDB").Text = "2203"
             host.Press("Btn_CodBELVENOR")
             Assert.Equal("H", host.Initials())
@@ -139,13 +139,13 @@ Public Class DatabaseTests
     Public Sub SearchByCodeTypeSearchesThatCodeAndIndistintoNothing()
         Using host As New Host
             host.Pick("Cmb_TipoCod", "Rude")
-            host.Enter("Txt_SearchTipoCod", "RU-50")
+            host.EnterText("Txt_SearchTipoCod", "RU-50")
             Assert.Equal("AB", host.Initials())
             host.Pick("Cmb_TipoCod", "Banco")
-            host.Enter("Txt_SearchTipoCod", "BN-88")
+            host.EnterText("Txt_SearchTipoCod", "BN-88")
             Assert.Equal("DFH", host.Initials())
             host.Pick("Cmb_TipoCod", "C.I.")
-            host.Enter("Txt_SearchTipoCod", "6300444")
+            host.EnterText("Txt_SearchTipoCod", "6300444")
             Assert.Equal("D", host.Initials())
             host.Pick("Cmb_TipoCod", "Pasaporte")
             host.Find(Of TextBox)("Txt_SearchTipoCod").Text = "PA-900"
@@ -206,7 +206,7 @@ Public Class DatabaseTests
             host.Find(Of ComboBox)(combo).SelectedIndex = index
             host.Press("Btn_SearchAllConditions")
             Assert.Equal(found, host.Initials())
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             Assert.Equal(found.Replace("C", "").Replace("G", ""), host.Initials())
         End Using
     End Sub
@@ -227,14 +227,14 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ResultsShowCountsColumnsAndColours()
         Using host As New Host
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             Assert.Equal("ABDEFH", host.Initials())
             Assert.Equal(6, host.Panel.NumberFound)
             Assert.Equal("6", host.Find(Of TextBox)("Txt_Encontrados").Text)
             Assert.Equal("2", host.Find(Of TextBox)("Txt_Antiguos").Text)
             Assert.Equal("4", host.Find(Of TextBox)("Txt_Nuevos").Text)
             Assert.Equal({"SEL", "N", "NOMBRE COMPLETO", "CURSO"}, host.Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.Name))
-            Assert.Equal({"1", "2", "3", "4", "5", "6"}, host.Shown("N"))
+            Assert.Equal({"1", "2", "3", "4", "5", "6"}, host.Cells("N"))
             Assert.Equal(250, host.Grid.Columns("NOMBRE COMPLETO").Width)
             Dim newAndActive As DataGridViewCellStyle = host.Style(1, "NOMBRE COMPLETO")
             Assert.Equal(Color.Gold, newAndActive.BackColor)
@@ -246,7 +246,7 @@ Public Class DatabaseTests
             Assert.Equal(Color.White, host.Style(5, "N").BackColor)
 
             host.Panel.RWReducedFormat = True
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             Assert.Equal(308, host.Panel.GridEX1.Width)
             Assert.Equal(200, host.Grid.Columns("NOMBRE COMPLETO").Width)
         End Using
@@ -257,10 +257,10 @@ Public Class DatabaseTests
         Using host As New Host
             Dim clicks As Integer = 0
             AddHandler host.Panel.ClickGridEX, Sub() clicks += 1
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             host.ClickRow(2)
             Assert.Equal(1, clicks)
-            Assert.Equal({"False", "False", "True", "False", "False", "False"}, host.Shown("SEL"))
+            Assert.Equal({"False", "False", "True", "False", "False", "False"}, host.Cells("SEL"))
             Assert.Equal("DIAZ BELTRAN SOFIA", host.Find(Of TextBox)("Txt_NameSelect").Text)
             Assert.Equal("DIAZ BELTRAN SOFIA", host.Find(Of TextBox)("Txt_DatosClick").Text)
             Assert.Equal("BV-2001", host.Find(Of TextBox)("Txt_CODDB").Text)
@@ -280,7 +280,7 @@ Public Class DatabaseTests
 
             host.ClickRow(2)
             Assert.Equal(3, clicks)
-            Assert.Equal("False", host.Shown("SEL")(2))
+            Assert.Equal("False", host.Cells("SEL")(2))
             Assert.Equal({"FLORES MENDEZ ANA"}, host.Items("Cmb_Selecteds"))
 
             host.Panel.BorrarEscogido()
@@ -295,16 +295,16 @@ Public Class DatabaseTests
         Using host As New Host
             Dim clicks As Integer = 0
             AddHandler host.Panel.ClickGridEX, Sub() clicks += 1
-            host.Enter("Txt_Nombres", "cruz alvarez")
+            host.EnterText("Txt_Nombres", "cruz alvarez")
             Assert.Equal(1, clicks)
-            Assert.Equal({"True"}, host.Shown("SEL"))
+            Assert.Equal({"True"}, host.Cells("SEL"))
             Assert.Equal("BV-1013", host.Panel.RWCodBELVENOR)
             Assert.Equal("2PA", host.Panel.RWCurso)
             Assert.Equal("1", host.Find(Of TextBox)("Txt_NumSelect").Text)
 
-            host.Enter("Txt_Nombres", "zzz")
+            host.EnterText("Txt_Nombres", "zzz")
             Assert.Equal(0, host.Panel.NumberFound)
-            Assert.Empty(host.Shown())
+            Assert.Empty(host.Cells())
             Assert.Equal("", host.Panel.RWCodBELVENOR)
             Assert.Equal("", host.Find(Of TextBox)("Txt_CODDB").Text)
             Assert.Equal("0", host.Find(Of TextBox)("Txt_NumSelect").Text)
@@ -314,7 +314,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub TheCopyButtonsPutTheTextOnTheClipboard()
         Using host As New Host
-            host.Enter("Txt_Nombres", "cruz alvarez")
+            host.EnterText("Txt_Nombres", "cruz alvarez")
             host.Find(Of Button)("Btn_CopyCodDB").PerformClick()
             Assert.Equal("BV-1013", Clipboard.GetText())
             host.Find(Of Button)("Btn_CopyCodBanco").PerformClick()
@@ -328,7 +328,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub TheFieldChooserShowsAndHidesColumns()
         Using host As New Host
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             Dim chooser As CheckedListBox = CType(host.Find(Of Control)("GridEXFieldChooserControl1").Controls(0), CheckedListBox)
             Assert.Equal(host.Grid.Columns.Count, chooser.Items.Count)
             Assert.Equal({"SEL", "N", "NOMBRE COMPLETO", "CURSO"}, chooser.CheckedItems.Cast(Of String))
@@ -342,7 +342,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub TheExcelReportWritesTheVisibleColumnsButSelWithEveryRow()
         Using host As New Host
-            host.Enter("Txt_Nombres", "beltran")
+            host.EnterText("Txt_Nombres", "beltran")
             Dim chooser As CheckedListBox = CType(host.Find(Of Control)("GridEXFieldChooserControl1").Controls(0), CheckedListBox)
             chooser.SetItemChecked(chooser.Items.IndexOf("CODDB"), True)
             Dim sheet As New IO.StringWriter
@@ -366,12 +366,12 @@ Public Class DatabaseTests
         Using host As New Host
             host.Panel.RWSERVER_NAME = "localhost,14330"
             Try
-                host.Enter("Txt_Nombres", "an")
+                host.EnterText("Txt_Nombres", "an")
                 Assert.Equal(0, host.Panel.NumberFound)
             Finally
                 host.Panel.RWSERVER_NAME = "(local)"
             End Try
-            host.Enter("Txt_Nombres", "an")
+            host.EnterText("Txt_Nombres", "an")
             Assert.Equal(6, host.Panel.NumberFound)
         End Using
     End Sub
