@@ -51,6 +51,12 @@ Friend Class Host
         End Get
     End Property
 
+    Friend ReadOnly Property Chooser As CheckedListBox
+        Get
+            Return CType(Find(Of Control)("GridEXFieldChooserControl1").Controls(0), CheckedListBox)
+        End Get
+    End Property
+
     ''' <summary>A mouse click on a cell of the grid.</summary>
     Friend Sub ClickRow(ByVal row As Integer, Optional ByVal column As Integer = 2)
         Raise(Grid, "OnCellMouseClick", New DataGridViewCellMouseEventArgs(column, row, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))

@@ -329,7 +329,7 @@ Public Class DatabaseTests
     Public Sub TheFieldChooserShowsAndHidesColumns()
         Using host As New Host
             host.EnterText("Txt_Nombres", "an")
-            Dim chooser As CheckedListBox = CType(host.Find(Of Control)("GridEXFieldChooserControl1").Controls(0), CheckedListBox)
+            Dim chooser As CheckedListBox = host.Chooser
             Assert.Equal(host.Grid.Columns.Count, chooser.Items.Count)
             Assert.Equal({"SEL", "N", "NOMBRE COMPLETO", "CURSO"}, chooser.CheckedItems.Cast(Of String))
             chooser.SetItemChecked(chooser.Items.IndexOf("CODDB"), True)
@@ -343,7 +343,7 @@ Public Class DatabaseTests
     Public Sub TheExcelReportWritesTheVisibleColumnsButSelWithEveryRow()
         Using host As New Host
             host.EnterText("Txt_Nombres", "beltran")
-            Dim chooser As CheckedListBox = CType(host.Find(Of Control)("GridEXFieldChooserControl1").Controls(0), CheckedListBox)
+            Dim chooser As CheckedListBox = host.Chooser
             chooser.SetItemChecked(chooser.Items.IndexOf("CODDB"), True)
             Dim sheet As New IO.StringWriter
             Dim output As IO.TextWriter = Console.Out

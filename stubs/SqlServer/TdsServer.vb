@@ -41,8 +41,8 @@ Module TdsServer
                         Case &H12
                             Send(stream, New Byte() {0, 0, 26, 0, 6, 1, 0, 32, 0, 1, 2, 0, 33, 0, 1, 3, 0, 34, 0, 0, 4, 0, 34, 0, 1, &HFF, 15, 0, 0, 0, 0, 0, 2, 0, 0}, packetSize)
                         Case &H10
-                            Send(stream, LoginAnswer(BitConverter.ToInt32(message, 8)), packetSize)
                             packetSize = BitConverter.ToInt32(message, 8)
+                            Send(stream, LoginAnswer(packetSize), packetSize)
                         Case &H1
                             Dim headers As Integer = BitConverter.ToInt32(message, 0)
                             Send(stream, Answer(Encoding.Unicode.GetString(message, headers, message.Length - headers)), packetSize)
