@@ -110,10 +110,9 @@ Partial Public Class UC_SearchStudent
         End Select
         querySEARCH = query.ToString
     End Sub
-    Public Sub Buscar_Nombres(ByRef Nombre As String)
+    Public Sub Buscar_Nombres(ByVal Nombre As String)
         Dim NOM_CADENA As String
-        ' Nombre is ByRef, so the caller's variable, or a property through copy-back, receives the
-        ' trimmed, quote-doubled text.
+        ' Nombre is ByVal, so the caller's text box keeps the text as typed.
         Nombre = Replace(Trim(Nombre), "'", "''")
         ' Inner spaces become wildcards, so the words must appear in order with anything between
         ' them. For example, "a b" becomes LIKE '%a%b%'.

@@ -45,6 +45,8 @@ Partial Public Class UC_SearchStudent
             queryCursos.Append("SELECT ID,Curso From DetalleCurso ")
             queryCursos.Append(" WHERE active='1' AND IDNivel='" & Replace(Convert.ToString(Me.Cmb_Nivel.SelectedValue), "'", "''") & "' ORDER BY ID ASC")
             DS_DetalleCurso = ExecuteQueryDS(queryCursos.ToString)
+            ' A level with no active course has no students to search; the grid keeps its results.
+            If DS_DetalleCurso.Tables("Tabla").Rows.Count = 0 Then Exit Sub
 
             Criterios_Iniciales()
 
@@ -52,8 +54,7 @@ Partial Public Class UC_SearchStudent
 
             query.Append("WHERE ( ")
             ' The first course opens the list without OR and the others are joined with OR. Three
-            ' courses give (CURSO='a' OR CURSO='b' OR CURSO='c' ). This needs at least one active
-            ' course row.
+            ' courses give (CURSO='a' OR CURSO='b' OR CURSO='c' ).
             query.Append(" (DatosAlumno.CURSO='" & Replace(Convert.ToString(DS_DetalleCurso.Tables("Tabla").Rows(0)("Curso")), "'", "''") & "'")
             For i = 1 To DS_DetalleCurso.Tables("Tabla").Rows.Count - 1
                 query.Append(" OR DatosAlumno.CURSO='" & Replace(Convert.ToString(DS_DetalleCurso.Tables("Tabla").Rows(i)("Curso")), "'", "''") & "'")

@@ -37,7 +37,7 @@ Public Class DatabaseTests
             Assert.Equal({"Indistinto", "Normal", "Beca"}, host.Items("Cmb_TipoPago"))
             Assert.Equal(0, host.Panel.Cmb_TipoPago.SelectedIndex)
             Assert.Equal({"Antiguo con reserva", "Antiguo observado", "Antiguo sin reserva", "Nuevo con traspaso", "Nuevo reincorporado", "Nuevo preinscrito", "Nuevo inscrito"}, host.Items("Cmb_SelAntiguedad"))
-            Assert.Equal({"Primaria", "Secundaria"}, host.Items("Cmb_Nivel"))
+            Assert.Equal({"Primaria", "Secundaria", "Inicial"}, host.Items("Cmb_Nivel"))
         End Using
     End Sub
 
@@ -51,6 +51,9 @@ Public Class DatabaseTests
             Assert.Equal({"ALVAREZ CRUZ ANA MARIA"}, host.Cells())
             host.Panel.Buscar_Nombres("an ros")
             Assert.Equal({"HUANCA QUISPE ROSA"}, host.Cells())
+            host.EnterText("Txt_Nombres", "d'a")
+            host.Press("Btn_Nombres")
+            Assert.Equal("d'a", host.Find(Of TextBox)("Txt_Nombres").Text)
         End Using
     End Sub
 
@@ -118,6 +121,9 @@ Public Class DatabaseTests
             Assert.Equal("DEFH", host.Initials())
             host.Pick("Cmb_Nivel", "Primaria")
             host.Panel.Buscar_AlumnosNivel()
+            Assert.Equal("ABC", host.Initials())
+            host.Pick("Cmb_Nivel", "Inicial")
+            host.Press("Btn_Nivel")
             Assert.Equal("ABC", host.Initials())
         End Using
     End Sub

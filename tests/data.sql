@@ -5,7 +5,7 @@ INSERT INTO IDAntiguedad (IDAntiguedad, Descrip, IDOrden, active) VALUES
  (0, 'Antiguo sin reserva', 3, 1), (1, 'Nuevo inscrito', 8, 1), (2, 'Nuevo reincorporado', 6, 1),
  (3, 'Nuevo con traspaso', 5, 1), (4, 'Nuevo preinscrito', 7, 1), (5, 'Antiguo retirado', 4, 0),
  (6, 'Antiguo con reserva', 1, 1), (7, 'Antiguo observado', 2, 1);
-INSERT INTO IDNivel (ID, Descrip, IDOrden) VALUES (1, 'Secundaria', 2), (2, 'Primaria', 1);
+INSERT INTO IDNivel (ID, Descrip, IDOrden) VALUES (1, 'Secundaria', 2), (2, 'Primaria', 1), (3, 'Inicial', 3);
 INSERT INTO DetalleCurso (ID, Curso, IDTurno, IDNivel, active) VALUES
  (1, '1PA', 'M', 2, 1), (2, '2PA', 'M', 2, 1), (3, '3PA', 'M', 2, 0),
  (4, '1SA', 'T', 1, 1), (5, '2SA', 'T', 1, 1), (6, '1SN', 'N', 1, 1);
