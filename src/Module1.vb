@@ -71,6 +71,9 @@ Module Module1
         Catch ex As Exception
             ' The error is shown and swallowed, so the caller cannot tell the command failed.
             MsgBox(ex.ToString)
+        Finally
+            ' After an error the connection is still open; after success it is already Nothing.
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
     End Sub
 
@@ -92,6 +95,8 @@ Module Module1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
         ' On error this is an empty DataSet; on success the rows are in the table "Tabla".
         Return ds
@@ -123,7 +128,8 @@ Module Module1
             If Not dv Is Nothing Then
                 With dv
                     .Refresh()
-                    .FirstDisplayedScrollingRowIndex = BindingSource.Position
+                    ' With no rows the position is -1, which the grid refuses.
+                    If BindingSource.Position > -1 Then .FirstDisplayedScrollingRowIndex = BindingSource.Position
                 End With
             End If
             bEdit = False
