@@ -325,8 +325,9 @@ Partial Public Class UC_SearchStudent
             ' copied here so that Select("SEL=TRUE") below sees it.
             DS_DatosAlumno.Tables("Tabla").Rows(GridEX1.GetValue("N") - 1)("SEL") = GridEX1.GetValue("SEL")
 
-            ' Col 0 is the SEL checkbox, so its value is not copied to Txt_DatosClick.
-            If GridEX1.Col > 0 Then Txt_DatosClick.Text = GridEX1.GetValue(GridEX1.CurrentColumn)
+            ' Col 0 is the SEL checkbox, so its value is not copied to Txt_DatosClick. An empty
+            ' (DBNull) cell becomes empty text.
+            If GridEX1.Col > 0 Then Txt_DatosClick.Text = GridEX1.GetValue(GridEX1.CurrentColumn) & ""
 
             Txt_NameSelect.Text = GridEX1.GetValue("NOMBRE COMPLETO")
 
@@ -489,7 +490,8 @@ Partial Public Class UC_SearchStudent
 
     Private Sub Btn_CopyClick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_CopyClick.Click
         Clipboard.Clear()
-        Clipboard.SetText(Txt_DatosClick.Text)
+        ' SetText refuses empty text, so an empty box leaves the clipboard cleared.
+        If Txt_DatosClick.Text <> "" Then Clipboard.SetText(Txt_DatosClick.Text)
     End Sub
 
     Public Property RWCodBELVENOR() As String

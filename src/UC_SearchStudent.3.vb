@@ -70,12 +70,13 @@ Partial Public Class UC_SearchStudent
 
     Private Sub Btn_CopyCodDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_CopyCodDB.Click
         System.Windows.Forms.Clipboard.Clear()
-        System.Windows.Forms.Clipboard.SetText(Txt_CODDB.Text)
+        ' SetText refuses empty text, so an empty box leaves the clipboard cleared.
+        If Txt_CODDB.Text <> "" Then System.Windows.Forms.Clipboard.SetText(Txt_CODDB.Text)
     End Sub
 
     Private Sub Btn_CopyCodBanco_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_CopyCodBanco.Click
         System.Windows.Forms.Clipboard.Clear()
-        System.Windows.Forms.Clipboard.SetText(Txt_CodBanco.Text)
+        If Txt_CodBanco.Text <> "" Then System.Windows.Forms.Clipboard.SetText(Txt_CodBanco.Text)
     End Sub
 
     Private Sub Btn_ReportXLS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ReportXLS.Click

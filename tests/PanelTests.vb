@@ -320,6 +320,9 @@ Public Class DatabaseTests
     <Fact>
     Public Sub TheCopyButtonsPutTheTextOnTheClipboard()
         Using host As New Host
+            Clipboard.SetText("old")
+            host.Find(Of Button)("Btn_CopyCodBanco").PerformClick()
+            Assert.Equal("", Clipboard.GetText())
             host.EnterText("Txt_Nombres", "cruz alvarez")
             host.Find(Of Button)("Btn_CopyCodDB").PerformClick()
             Assert.Equal("BV-1013", Clipboard.GetText())
@@ -342,6 +345,9 @@ Public Class DatabaseTests
             chooser.SetItemChecked(chooser.Items.IndexOf("N"), False)
             Assert.True(host.Grid.Columns("CODDB").Visible)
             Assert.False(host.Grid.Columns("N").Visible)
+            chooser.SetItemChecked(chooser.Items.IndexOf("Telf.Padre"), True)
+            host.ClickRow(1, host.Grid.Columns("Telf.Padre").Index)
+            Assert.Equal("BELTRAN DIAZ LUIS", host.Find(Of TextBox)("Txt_NameSelect").Text)
         End Using
     End Sub
 
