@@ -20,8 +20,8 @@ Partial Class UC_SearchStudent
     Friend WithEvents Txt_Antiguos As System.Windows.Forms.TextBox
     Friend WithEvents Txt_DatosClick As System.Windows.Forms.TextBox
     Friend WithEvents Txt_Nombres As System.Windows.Forms.TextBox
-    Friend WithEvents CCC_01 As Janus.Windows.Ribbon.ContainerControlCommand
-    Friend WithEvents ZBtn_01 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents CCC_Orden As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents Btn_Spacer1 As Janus.Windows.Ribbon.ButtonCommand
     Friend WithEvents Btn_Nombres As Janus.Windows.Ribbon.ButtonCommand
     Friend WithEvents CCC_Turno As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents CCC_Nivel As Janus.Windows.Ribbon.ContainerControlCommand
@@ -50,16 +50,16 @@ Partial Class UC_SearchStudent
     Friend WithEvents Txt_NumSelect As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents RibbonGroup3 As Janus.Windows.Ribbon.RibbonGroup
-    Friend WithEvents ZCCC_02 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_SearchCodDB As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents Txt_SearchCodDB As System.Windows.Forms.TextBox
-    Friend WithEvents ZCCC_03 As Janus.Windows.Ribbon.ContainerControlCommand
-    Friend WithEvents ZCCC_04 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_TipoCod As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_SearchTipoCod As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents Cmb_TipoCod As System.Windows.Forms.ComboBox
     Friend WithEvents Txt_SearchTipoCod As System.Windows.Forms.TextBox
     Friend WithEvents Btn_CodBELVENOR As Janus.Windows.Ribbon.ButtonCommand
-    Friend WithEvents ZBtn_02 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents Btn_Spacer2 As Janus.Windows.Ribbon.ButtonCommand
     Friend WithEvents Btn_CodTipo As Janus.Windows.Ribbon.ButtonCommand
     Public WithEvents Txt_CursoClick As System.Windows.Forms.TextBox
     Friend WithEvents RibbonGroup4 As Janus.Windows.Ribbon.RibbonGroup
-    Friend WithEvents ZCCC_05 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_TipoFecha As Janus.Windows.Ribbon.ContainerControlCommand
 End Class

@@ -32,8 +32,8 @@ Partial Class UC_SearchStudent
         Me.RibbonGroup1 = New Janus.Windows.Ribbon.RibbonGroup
         Me.CCC_TipoNombre = New Janus.Windows.Ribbon.ContainerControlCommand
         Me.CCC_Nombres = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.CCC_01 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZBtn_01 = New Janus.Windows.Ribbon.ButtonCommand
+        Me.CCC_Orden = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.Btn_Spacer1 = New Janus.Windows.Ribbon.ButtonCommand
         Me.Btn_Nombres = New Janus.Windows.Ribbon.ButtonCommand
         Me.RibbonGroup2 = New Janus.Windows.Ribbon.RibbonGroup
         Me.CCC_Turno = New Janus.Windows.Ribbon.ContainerControlCommand
@@ -43,26 +43,26 @@ Partial Class UC_SearchStudent
         Me.Btn_Nivel = New Janus.Windows.Ribbon.ButtonCommand
         Me.Btn_Curso = New Janus.Windows.Ribbon.ButtonCommand
         Me.RibbonGroup3 = New Janus.Windows.Ribbon.RibbonGroup
-        Me.ZCCC_02 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_03 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_04 = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_SearchCodDB = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_TipoCod = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_SearchTipoCod = New Janus.Windows.Ribbon.ContainerControlCommand
         Me.Btn_CodBELVENOR = New Janus.Windows.Ribbon.ButtonCommand
-        Me.ZBtn_02 = New Janus.Windows.Ribbon.ButtonCommand
+        Me.Btn_Spacer2 = New Janus.Windows.Ribbon.ButtonCommand
         Me.Btn_CodTipo = New Janus.Windows.Ribbon.ButtonCommand
         Me.RibbonGroup4 = New Janus.Windows.Ribbon.RibbonGroup
-        Me.ZCCC_05 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_06 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_07 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZBtn_03 = New Janus.Windows.Ribbon.ButtonCommand
-        Me.ZBtn_04 = New Janus.Windows.Ribbon.ButtonCommand
+        Me.CCC_TipoFecha = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_Desde = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_Hasta = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.Btn_Spacer3 = New Janus.Windows.Ribbon.ButtonCommand
+        Me.Btn_Spacer4 = New Janus.Windows.Ribbon.ButtonCommand
         Me.Btn_Fecha = New Janus.Windows.Ribbon.ButtonCommand
         Me.RibbonGroup5 = New Janus.Windows.Ribbon.RibbonGroup
-        Me.ZCCC_08 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_09 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_10 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_11 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_12 = New Janus.Windows.Ribbon.ContainerControlCommand
-        Me.ZCCC_13 = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_CondActivos = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_CondGenero = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_CondAntiguedad = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_CondPromovidos = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_CondPromovidosAct = New Janus.Windows.Ribbon.ContainerControlCommand
+        Me.CCC_TipoPago = New Janus.Windows.Ribbon.ContainerControlCommand
         Me.Btn_SearchAllConditions = New Janus.Windows.Ribbon.ButtonCommand
         Me.RibbonTab2 = New Janus.Windows.Ribbon.RibbonTab
         Me.Dtp_DiscFechaInicial = New System.Windows.Forms.DateTimePicker
@@ -316,7 +316,7 @@ Partial Class UC_SearchStudent
         '
         'RibbonGroup1
         '
-        Me.RibbonGroup1.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.CCC_TipoNombre, Me.CCC_Nombres, Me.CCC_01, Me.ZBtn_01, Me.Btn_Nombres})
+        Me.RibbonGroup1.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.CCC_TipoNombre, Me.CCC_Nombres, Me.CCC_Orden, Me.Btn_Spacer1, Me.Btn_Nombres})
         Me.RibbonGroup1.ImageKey = ""
         Me.RibbonGroup1.Key = "RibbonGroup1"
         Me.RibbonGroup1.Name = "RibbonGroup1"
@@ -336,20 +336,20 @@ Partial Class UC_SearchStudent
         Me.CCC_Nombres.Name = "CCC_Nombres"
         Me.CCC_Nombres.Text = "Nombre"
         '
-        'CCC_01
+        'CCC_Orden
         '
-        Me.CCC_01.Control = Me.Cmb_Orden
-        Me.CCC_01.Key = "ContainerControlCommand1"
-        Me.CCC_01.Name = "CCC_01"
-        Me.CCC_01.Text = "Orden"
+        Me.CCC_Orden.Control = Me.Cmb_Orden
+        Me.CCC_Orden.Key = "ContainerControlCommand1"
+        Me.CCC_Orden.Name = "CCC_Orden"
+        Me.CCC_Orden.Text = "Orden"
         '
-        'ZBtn_01
+        'Btn_Spacer1
         '
-        Me.ZBtn_01.Enabled = False
-        Me.ZBtn_01.Key = "ButtonCommand1"
-        Me.ZBtn_01.Name = "ZBtn_01"
-        Me.ZBtn_01.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
-        Me.ZBtn_01.Text = ""
+        Me.Btn_Spacer1.Enabled = False
+        Me.Btn_Spacer1.Key = "ButtonCommand1"
+        Me.Btn_Spacer1.Name = "Btn_Spacer1"
+        Me.Btn_Spacer1.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
+        Me.Btn_Spacer1.Text = ""
         '
         'Btn_Nombres
         '
@@ -417,32 +417,32 @@ Partial Class UC_SearchStudent
         '
         'RibbonGroup3
         '
-        Me.RibbonGroup3.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.ZCCC_02, Me.ZCCC_03, Me.ZCCC_04, Me.Btn_CodBELVENOR, Me.ZBtn_02, Me.Btn_CodTipo})
+        Me.RibbonGroup3.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.CCC_SearchCodDB, Me.CCC_TipoCod, Me.CCC_SearchTipoCod, Me.Btn_CodBELVENOR, Me.Btn_Spacer2, Me.Btn_CodTipo})
         Me.RibbonGroup3.ImageKey = ""
         Me.RibbonGroup3.Key = "RibbonGroup3"
         Me.RibbonGroup3.Name = "RibbonGroup3"
         Me.RibbonGroup3.Text = "POR CODIGOS"
         '
-        'ZCCC_02
+        'CCC_SearchCodDB
         '
-        Me.ZCCC_02.Control = Me.Txt_SearchCodDB
-        Me.ZCCC_02.Key = "ContainerControlCommand1"
-        Me.ZCCC_02.Name = "ZCCC_02"
-        Me.ZCCC_02.Text = "Cod DB"
+        Me.CCC_SearchCodDB.Control = Me.Txt_SearchCodDB
+        Me.CCC_SearchCodDB.Key = "ContainerControlCommand1"
+        Me.CCC_SearchCodDB.Name = "CCC_SearchCodDB"
+        Me.CCC_SearchCodDB.Text = "Cod DB"
         '
-        'ZCCC_03
+        'CCC_TipoCod
         '
-        Me.ZCCC_03.Control = Me.Cmb_TipoCod
-        Me.ZCCC_03.Key = "ContainerControlCommand1"
-        Me.ZCCC_03.Name = "ZCCC_03"
-        Me.ZCCC_03.Text = "Tipo"
+        Me.CCC_TipoCod.Control = Me.Cmb_TipoCod
+        Me.CCC_TipoCod.Key = "ContainerControlCommand1"
+        Me.CCC_TipoCod.Name = "CCC_TipoCod"
+        Me.CCC_TipoCod.Text = "Tipo"
         '
-        'ZCCC_04
+        'CCC_SearchTipoCod
         '
-        Me.ZCCC_04.Control = Me.Txt_SearchTipoCod
-        Me.ZCCC_04.Key = "ContainerControlCommand2"
-        Me.ZCCC_04.Name = "ZCCC_04"
-        Me.ZCCC_04.Text = "Cod"
+        Me.CCC_SearchTipoCod.Control = Me.Txt_SearchTipoCod
+        Me.CCC_SearchTipoCod.Key = "ContainerControlCommand2"
+        Me.CCC_SearchTipoCod.Name = "CCC_SearchTipoCod"
+        Me.CCC_SearchTipoCod.Text = "Cod"
         '
         'Btn_CodBELVENOR
         '
@@ -452,13 +452,13 @@ Partial Class UC_SearchStudent
         Me.Btn_CodBELVENOR.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
         Me.Btn_CodBELVENOR.Text = ""
         '
-        'ZBtn_02
+        'Btn_Spacer2
         '
-        Me.ZBtn_02.Enabled = False
-        Me.ZBtn_02.Key = "ButtonCommand1"
-        Me.ZBtn_02.Name = "ZBtn_02"
-        Me.ZBtn_02.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
-        Me.ZBtn_02.Text = ""
+        Me.Btn_Spacer2.Enabled = False
+        Me.Btn_Spacer2.Key = "ButtonCommand1"
+        Me.Btn_Spacer2.Name = "Btn_Spacer2"
+        Me.Btn_Spacer2.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
+        Me.Btn_Spacer2.Text = ""
         '
         'Btn_CodTipo
         '
@@ -470,49 +470,49 @@ Partial Class UC_SearchStudent
         '
         'RibbonGroup4
         '
-        Me.RibbonGroup4.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.ZCCC_05, Me.ZCCC_06, Me.ZCCC_07, Me.ZBtn_03, Me.ZBtn_04, Me.Btn_Fecha})
+        Me.RibbonGroup4.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.CCC_TipoFecha, Me.CCC_Desde, Me.CCC_Hasta, Me.Btn_Spacer3, Me.Btn_Spacer4, Me.Btn_Fecha})
         Me.RibbonGroup4.ImageKey = ""
         Me.RibbonGroup4.Key = "RibbonGroup4"
         Me.RibbonGroup4.Name = "RibbonGroup4"
         Me.RibbonGroup4.Text = "POR FECHA"
         '
-        'ZCCC_05
+        'CCC_TipoFecha
         '
-        Me.ZCCC_05.Control = Me.Cmb_TipoFecha
-        Me.ZCCC_05.ControlWidth = 95
-        Me.ZCCC_05.Key = "ContainerControlCommand1"
-        Me.ZCCC_05.Name = "ZCCC_05"
-        Me.ZCCC_05.Text = "Tipo"
+        Me.CCC_TipoFecha.Control = Me.Cmb_TipoFecha
+        Me.CCC_TipoFecha.ControlWidth = 95
+        Me.CCC_TipoFecha.Key = "ContainerControlCommand1"
+        Me.CCC_TipoFecha.Name = "CCC_TipoFecha"
+        Me.CCC_TipoFecha.Text = "Tipo"
         '
-        'ZCCC_06
+        'CCC_Desde
         '
-        Me.ZCCC_06.Control = Me.DTP_Desde
-        Me.ZCCC_06.ControlWidth = 95
-        Me.ZCCC_06.Key = "ContainerControlCommand2"
-        Me.ZCCC_06.Name = "ZCCC_06"
-        Me.ZCCC_06.Text = "Desde"
+        Me.CCC_Desde.Control = Me.DTP_Desde
+        Me.CCC_Desde.ControlWidth = 95
+        Me.CCC_Desde.Key = "ContainerControlCommand2"
+        Me.CCC_Desde.Name = "CCC_Desde"
+        Me.CCC_Desde.Text = "Desde"
         '
-        'ZCCC_07
+        'CCC_Hasta
         '
-        Me.ZCCC_07.Control = Me.DTP_Hasta
-        Me.ZCCC_07.ControlWidth = 95
-        Me.ZCCC_07.Key = "ContainerControlCommand3"
-        Me.ZCCC_07.Name = "ZCCC_07"
-        Me.ZCCC_07.Text = "Hasta"
+        Me.CCC_Hasta.Control = Me.DTP_Hasta
+        Me.CCC_Hasta.ControlWidth = 95
+        Me.CCC_Hasta.Key = "ContainerControlCommand3"
+        Me.CCC_Hasta.Name = "CCC_Hasta"
+        Me.CCC_Hasta.Text = "Hasta"
         '
-        'ZBtn_03
+        'Btn_Spacer3
         '
-        Me.ZBtn_03.Key = "ButtonCommand1"
-        Me.ZBtn_03.Name = "ZBtn_03"
-        Me.ZBtn_03.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
-        Me.ZBtn_03.Text = ""
+        Me.Btn_Spacer3.Key = "ButtonCommand1"
+        Me.Btn_Spacer3.Name = "Btn_Spacer3"
+        Me.Btn_Spacer3.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
+        Me.Btn_Spacer3.Text = ""
         '
-        'ZBtn_04
+        'Btn_Spacer4
         '
-        Me.ZBtn_04.Key = "ButtonCommand2"
-        Me.ZBtn_04.Name = "ZBtn_04"
-        Me.ZBtn_04.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
-        Me.ZBtn_04.Text = ""
+        Me.Btn_Spacer4.Key = "ButtonCommand2"
+        Me.Btn_Spacer4.Name = "Btn_Spacer4"
+        Me.Btn_Spacer4.SizeStyle = CType(2, Janus.Windows.Ribbon.CommandSizeStyle)
+        Me.Btn_Spacer4.Text = ""
         '
         'Btn_Fecha
         '
@@ -524,53 +524,53 @@ Partial Class UC_SearchStudent
         '
         'RibbonGroup5
         '
-        Me.RibbonGroup5.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.ZCCC_08, Me.ZCCC_09, Me.ZCCC_10, Me.ZCCC_11, Me.ZCCC_12, Me.ZCCC_13, Me.Btn_SearchAllConditions})
+        Me.RibbonGroup5.Commands.AddRange(New Janus.Windows.Ribbon.CommandBase() {Me.CCC_CondActivos, Me.CCC_CondGenero, Me.CCC_CondAntiguedad, Me.CCC_CondPromovidos, Me.CCC_CondPromovidosAct, Me.CCC_TipoPago, Me.Btn_SearchAllConditions})
         Me.RibbonGroup5.ImageKey = ""
         Me.RibbonGroup5.Key = "RibbonGroup5"
         Me.RibbonGroup5.Name = "RibbonGroup5"
         Me.RibbonGroup5.Text = "CONDICIONES"
         '
-        'ZCCC_08
+        'CCC_CondActivos
         '
-        Me.ZCCC_08.Control = Me.Cmb_CondActivos
-        Me.ZCCC_08.Key = "ContainerControlCommand1"
-        Me.ZCCC_08.Name = "ZCCC_08"
-        Me.ZCCC_08.Text = ""
+        Me.CCC_CondActivos.Control = Me.Cmb_CondActivos
+        Me.CCC_CondActivos.Key = "ContainerControlCommand1"
+        Me.CCC_CondActivos.Name = "CCC_CondActivos"
+        Me.CCC_CondActivos.Text = ""
         '
-        'ZCCC_09
+        'CCC_CondGenero
         '
-        Me.ZCCC_09.Control = Me.Cmb_CondGenero
-        Me.ZCCC_09.Key = "ContainerControlCommand2"
-        Me.ZCCC_09.Name = "ZCCC_09"
-        Me.ZCCC_09.Text = ""
+        Me.CCC_CondGenero.Control = Me.Cmb_CondGenero
+        Me.CCC_CondGenero.Key = "ContainerControlCommand2"
+        Me.CCC_CondGenero.Name = "CCC_CondGenero"
+        Me.CCC_CondGenero.Text = ""
         '
-        'ZCCC_10
+        'CCC_CondAntiguedad
         '
-        Me.ZCCC_10.Control = Me.Cmb_CondAntiguedad
-        Me.ZCCC_10.Key = "ContainerControlCommand3"
-        Me.ZCCC_10.Name = "ZCCC_10"
-        Me.ZCCC_10.Text = ""
+        Me.CCC_CondAntiguedad.Control = Me.Cmb_CondAntiguedad
+        Me.CCC_CondAntiguedad.Key = "ContainerControlCommand3"
+        Me.CCC_CondAntiguedad.Name = "CCC_CondAntiguedad"
+        Me.CCC_CondAntiguedad.Text = ""
         '
-        'ZCCC_11
+        'CCC_CondPromovidos
         '
-        Me.ZCCC_11.Control = Me.Cmb_CondPromovidos
-        Me.ZCCC_11.Key = "ContainerControlCommand4"
-        Me.ZCCC_11.Name = "ZCCC_11"
-        Me.ZCCC_11.Text = "Ant"
+        Me.CCC_CondPromovidos.Control = Me.Cmb_CondPromovidos
+        Me.CCC_CondPromovidos.Key = "ContainerControlCommand4"
+        Me.CCC_CondPromovidos.Name = "CCC_CondPromovidos"
+        Me.CCC_CondPromovidos.Text = "Ant"
         '
-        'ZCCC_12
+        'CCC_CondPromovidosAct
         '
-        Me.ZCCC_12.Control = Me.Cmb_CondPromovidosAct
-        Me.ZCCC_12.Key = "ContainerControlCommand1"
-        Me.ZCCC_12.Name = "ZCCC_12"
-        Me.ZCCC_12.Text = "Act"
+        Me.CCC_CondPromovidosAct.Control = Me.Cmb_CondPromovidosAct
+        Me.CCC_CondPromovidosAct.Key = "ContainerControlCommand1"
+        Me.CCC_CondPromovidosAct.Name = "CCC_CondPromovidosAct"
+        Me.CCC_CondPromovidosAct.Text = "Act"
         '
-        'ZCCC_13
+        'CCC_TipoPago
         '
-        Me.ZCCC_13.Control = Me.Cmb_TipoPago
-        Me.ZCCC_13.Key = "ContainerControlCommand1"
-        Me.ZCCC_13.Name = "ZCCC_13"
-        Me.ZCCC_13.Text = "TPago"
+        Me.CCC_TipoPago.Control = Me.Cmb_TipoPago
+        Me.CCC_TipoPago.Key = "ContainerControlCommand1"
+        Me.CCC_TipoPago.Name = "CCC_TipoPago"
+        Me.CCC_TipoPago.Text = "TPago"
         '
         'Btn_SearchAllConditions
         '

@@ -2,28 +2,28 @@ Imports Janus.Windows.GridEX
 Partial Public Class UC_SearchStudent
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents ZCCC_06 As Janus.Windows.Ribbon.ContainerControlCommand
-    Friend WithEvents ZCCC_07 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_Desde As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_Hasta As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents RibbonGroup5 As Janus.Windows.Ribbon.RibbonGroup
     Friend WithEvents Cmb_TipoFecha As System.Windows.Forms.ComboBox
-    Friend WithEvents ZCCC_08 As Janus.Windows.Ribbon.ContainerControlCommand
-    Friend WithEvents ZCCC_09 As Janus.Windows.Ribbon.ContainerControlCommand
-    Friend WithEvents ZCCC_10 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_CondActivos As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_CondGenero As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_CondAntiguedad As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents DTP_Desde As System.Windows.Forms.DateTimePicker
     Friend WithEvents DTP_Hasta As System.Windows.Forms.DateTimePicker
-    Friend WithEvents ZBtn_03 As Janus.Windows.Ribbon.ButtonCommand
-    Friend WithEvents ZBtn_04 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents Btn_Spacer3 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents Btn_Spacer4 As Janus.Windows.Ribbon.ButtonCommand
     Friend WithEvents Btn_Fecha As Janus.Windows.Ribbon.ButtonCommand
-    Friend WithEvents ZCCC_11 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_CondPromovidos As Janus.Windows.Ribbon.ContainerControlCommand
     Public WithEvents Cmb_CondActivos As System.Windows.Forms.ComboBox
-    Friend WithEvents ZCCC_12 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_CondPromovidosAct As Janus.Windows.Ribbon.ContainerControlCommand
     Public WithEvents GridEX1 As Janus.Windows.GridEX.GridEX
     Public WithEvents Cmb_CondGenero As System.Windows.Forms.ComboBox
     Public WithEvents Cmb_CondAntiguedad As System.Windows.Forms.ComboBox
     Public WithEvents Cmb_CondPromovidos As System.Windows.Forms.ComboBox
     Public WithEvents Cmb_CondPromovidosAct As System.Windows.Forms.ComboBox
     Public WithEvents Cmb_Selecteds As System.Windows.Forms.ComboBox
-    Friend WithEvents ZCCC_13 As Janus.Windows.Ribbon.ContainerControlCommand
+    Friend WithEvents CCC_TipoPago As Janus.Windows.Ribbon.ContainerControlCommand
     Friend WithEvents Btn_SearchAllConditions As Janus.Windows.Ribbon.ButtonCommand
     Friend WithEvents Btn_ReportXLS As System.Windows.Forms.Button
     Public WithEvents Txt_NameSelect As System.Windows.Forms.TextBox
