@@ -12,8 +12,7 @@ Partial Public Class UC_SearchStudent
     Public Delegate Sub ClickGridEXEventHandler()
 
     Private Sub Txt_SearchCodDB_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_SearchCodDB.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             Buscar_CodBELVENOR(Me.Txt_SearchCodDB.Text)
         End If
     End Sub

@@ -415,8 +415,7 @@ Partial Public Class UC_SearchStudent
 
 
     Private Sub Txt_Nombres_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Nombres.KeyPress
-        ' 13 is the Enter key.
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             Buscar_Nombres(Txt_Nombres.Text)
         End If
     End Sub
@@ -579,7 +578,7 @@ Partial Public Class UC_SearchStudent
     End Sub
 
     Private Sub Txt_SearchTipoCod_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_SearchTipoCod.KeyPress
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             Buscar_TipoCod()
         End If
     End Sub
