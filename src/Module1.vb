@@ -225,10 +225,10 @@ Module Module1
 
             Dim SaveConnACCESS As OleDbConnection = New OleDbConnection(ConnectionStringACCESS)
 
-            Dim ICmdOle As New OleDbDataAdapter
-            ICmdOle.SelectCommand = New OleDbCommand(query, SaveConnACCESS)
+            Dim AdapterOle As New OleDbDataAdapter
+            AdapterOle.SelectCommand = New OleDbCommand(query, SaveConnACCESS)
             ' Fill opens and closes the connection itself.
-            ICmdOle.Fill(ds)
+            AdapterOle.Fill(ds)
 
             SelectOleDbSrvRows = ds
 
@@ -240,9 +240,9 @@ Module Module1
 
             Dim SaveConnACCESS As OleDbConnection = New OleDbConnection(ConnectionStringACCESS)
 
-            Dim ICmdOle As New OleDbDataAdapter
-            ICmdOle.SelectCommand = New OleDbCommand(query, SaveConnACCESS)
-            ICmdOle.Fill(ds)
+            Dim AdapterOle As New OleDbDataAdapter
+            AdapterOle.SelectCommand = New OleDbCommand(query, SaveConnACCESS)
+            AdapterOle.Fill(ds)
 
             SelectOleDbSrvRows = ds
 

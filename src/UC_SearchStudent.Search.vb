@@ -204,26 +204,26 @@ Partial Public Class UC_SearchStudent
         GridEX1.RetrieveStructure()
         If FormatoReducido Then GridEX1.Size = New Point(308, 360)
         For Each GridExT As GridEXTable In GridEX1.Tables
-            For Each GridoExC As GridEXColumn In GridExT.Columns
-                GridoExC.EditType = EditType.NoEdit
-                If GridoExC.DataMember = "SEL" Then
-                    GridoExC.Width = 27
-                ElseIf GridoExC.DataMember = "N" Then
-                    If FormatoReducido Then GridoExC.Width = 30
-                    If Not FormatoReducido Then GridoExC.Width = 35
-                    GridoExC.CellStyle.FontSize = 7
-                ElseIf GridoExC.DataMember = "NOMBRE COMPLETO" Then
-                    If FormatoReducido Then GridoExC.Width = 200
-                    If Not FormatoReducido Then GridoExC.Width = 250
-                    GridoExC.CellStyle.FontSize = 8
-                ElseIf GridoExC.DataMember = "CURSO" Then
-                    If FormatoReducido Then GridoExC.Width = 40
-                    If Not FormatoReducido Then GridoExC.Width = 50
-                    GridoExC.CellStyle.FontSize = 7
+            For Each GridExC As GridEXColumn In GridExT.Columns
+                GridExC.EditType = EditType.NoEdit
+                If GridExC.DataMember = "SEL" Then
+                    GridExC.Width = 27
+                ElseIf GridExC.DataMember = "N" Then
+                    If FormatoReducido Then GridExC.Width = 30
+                    If Not FormatoReducido Then GridExC.Width = 35
+                    GridExC.CellStyle.FontSize = 7
+                ElseIf GridExC.DataMember = "NOMBRE COMPLETO" Then
+                    If FormatoReducido Then GridExC.Width = 200
+                    If Not FormatoReducido Then GridExC.Width = 250
+                    GridExC.CellStyle.FontSize = 8
+                ElseIf GridExC.DataMember = "CURSO" Then
+                    If FormatoReducido Then GridExC.Width = 40
+                    If Not FormatoReducido Then GridExC.Width = 50
+                    GridExC.CellStyle.FontSize = 7
                 Else
                     ' Only SEL, N, NOMBRE COMPLETO and CURSO stay visible. Hidden columns such as
                     ' CODDB, EFEC and ANT are still read with GetValue.
-                    GridoExC.Visible = False
+                    GridExC.Visible = False
                 End If
             Next
         Next
